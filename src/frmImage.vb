@@ -23,6 +23,7 @@ Public Class frmImage
         DesignY = 600
         AutoScaleMode = Windows.Forms.AutoScaleMode.Font
         TreeView1.BeginUpdate()
+        TreeView1.PathSeparator = Path.DirectorySeparatorChar
 
         Dim strDrive As String, tnDrive As TreeNode
         Dim astrDrives As String() = Directory.GetLogicalDrives()
@@ -51,7 +52,7 @@ Public Class frmImage
         tn.Nodes.Clear()  ' Clear the directory. 
 
         Dim astrDirectories() As DirectoryInfo
-        Dim strFullPath As String = tn.FullPath
+        Dim strFullPath As String = tn.FullPath.Replace("//", "/")
         Dim di As New DirectoryInfo(strFullPath)
         Try
             astrDirectories = di.GetDirectories
@@ -69,9 +70,9 @@ Public Class frmImage
     End Sub
     ' "tvea" is a "TreeViewEventArgs" object.
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal tvea As TreeViewEventArgs) Handles TreeView1.AfterSelect
-        ShowFiles(tvea.Node.FullPath)
+        ShowFiles(tvea.Node.FullPath.Replace("//", "/"))
         Label3.Text = ListView1.Items.Count.ToString & " : Images found "
-        tsPath.Text = tvea.Node.FullPath
+        tsPath.Text = Me.strDirectory
     End Sub
     Private Sub TreeView1_BeforeExpand(ByVal sender As Object, ByVal e As TreeViewCancelEventArgs) Handles TreeView1.BeforeExpand
         TreeView1.BeginUpdate()
