@@ -342,8 +342,9 @@ Public Class frmImage
     End Sub
 
     Private Sub pbxRight_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' RotateFlip changes the image in place. A 90 degree turn swaps width and height, so
-        ' redopic has to re-fit and re-center it.
+        ' RotateFlip turns a copy of the shown image in place. A 90 degree turn swaps width and
+        ' height, so redopic has to re-fit and re-center it.
+        pbResize.Image = pbResize.Image.Clone
         pbResize.Image.RotateFlip(RotateFlipType.Rotate90FlipNone)
         redopic()
 
@@ -351,6 +352,7 @@ Public Class frmImage
     End Sub
 
     Private Sub pbxRotLeft_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        pbResize.Image = pbResize.Image.Clone
         pbResize.Image.RotateFlip(RotateFlipType.Rotate270FlipNone)
         redopic()
 
@@ -358,6 +360,7 @@ Public Class frmImage
     End Sub
 
     Private Sub pbxMirror_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        pbResize.Image = pbResize.Image.Clone
         pbResize.Image.RotateFlip(RotateFlipType.RotateNoneFlipX)
         redopic()
 
