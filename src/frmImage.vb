@@ -150,10 +150,13 @@ Public Class frmImage
             Try
                 ' The Ext subitem keeps its leading dot, so name plus ext rebuilds the file name.
                 filename = li.SubItems(0).Text & li.SubItems(1).Text
+                ' The picture is read from a copy in memory, so its file stays unlocked, and the
+                ' picture it replaces is disposed. If the file cannot be loaded, the previous
+                ' picture and its path stay shown.
+                Dim oldImage As Image = pbResize.Image
+                pbResize.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Path.Combine(Me.strDirectory, filename))))
                 tsPath.Text = Path.Combine(Me.strDirectory, filename)
-                ' If the file cannot be loaded, the previous picture stays shown, though tsPath
-                ' already holds the new path.
-                pbResize.Image = Image.FromFile(tsPath.Text)
+                If oldImage IsNot Nothing Then oldImage.Dispose()
                 redopic()
                 tssSize.Text = "Size = " & pbResize.Image.Width.ToString & " x " & pbResize.Image.Height.ToString
                 Label3.Text = (li.Index + 1).ToString & " / " & ListView1.Items.Count.ToString
@@ -245,6 +248,8 @@ Public Class frmImage
             cropBitmap = New Bitmap(cropWidth, cropHeight)
             graphcCrop = Graphics.FromImage(cropBitmap)
             graphcCrop.DrawImage(bitmpCrop, 0, 0, croprectangle, GraphicsUnit.Pixel)
+            graphcCrop.Dispose()
+            bitmpCrop.Dispose()
 
             'display cropped image in new form
             frmCrop.pbCrop.Image = cropBitmap
@@ -259,10 +264,12 @@ Public Class frmImage
 
         Try
             If e.Button = MouseButtons.Left Then
-                ' A click without dragging keeps cropWidth and cropHeight from the previous drag,
-                ' paired with this new origin.
+                ' A new press starts an empty rectangle, so a click without dragging leaves
+                ' nothing to crop.
                 cropX = e.X
                 cropY = e.Y
+                cropWidth = 0
+                cropHeight = 0
                 oCropX = e.X
                 oCropY = e.Y
                 ' A new pen on each press picks up any change to cropPenColor, cropPenSize or
@@ -311,7 +318,9 @@ Public Class frmImage
                         cropX = e.X
                     End If
 
-                    pbResize.CreateGraphics.DrawRectangle(cropPen, cropX, cropY, cropWidth, cropHeight)
+                    Using g As Graphics = pbResize.CreateGraphics
+                        g.DrawRectangle(cropPen, cropX, cropY, cropWidth, cropHeight)
+                    End Using
 
                     tssCropsize.Visible = True
                     tssCropsize.Text = "Size = " & cropWidth & " x " & cropHeight

@@ -94,7 +94,10 @@ Public Class FormTests
         Assert.InRange(box.Height, 1, panel.Height - 100)
         Assert.Equal(CInt((panel.Height - box.Height) / 2), box.Top)
 
+        ' The picture that is replaced is disposed, so its width can no longer be read.
+        Dim wide = box.Image
         Choose("tall.Png")
+        Assert.Throws(Of ArgumentException)(Function() wide.Width)
         Assert.Equal(panel.Height, box.Height)
         Assert.InRange(box.Width, 1, panel.Width - 100)
         Assert.Equal(CInt((panel.Width - box.Width) / 2), box.Left)
