@@ -18,7 +18,7 @@ Public Class frmImage
         MsgBox("Current screen resolution is " & Screen.FromControl(Me).Bounds.Size.ToString)
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmImage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         DesignX = 800
         DesignY = 600
         AutoScaleMode = Windows.Forms.AutoScaleMode.Font
@@ -90,7 +90,7 @@ Public Class frmImage
     ''' <summary>
     ''' End stops the whole program at once, without the usual form closing events.
     ''' </summary>
-    Private Sub frmDirDemo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Leave
+    Private Sub frmImage_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Leave
         End
     End Sub
     Public Sub ShowFiles(ByVal strDirectory As String)
