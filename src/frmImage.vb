@@ -209,17 +209,8 @@ Public Class frmImage
             pbResize.SizeMode = PictureBoxSizeMode.StretchImage
 
             ' determine the left and the top of the image
-            Dim imgSizeWidth As Integer = pbResize.Width
-            Dim imgSizeHeight As Integer = pbResize.Height
-
-            Dim left As Integer
-            Dim top As Integer
-
-            left = (shWidth - imgSizeWidth) / 2
-            top = (shHeight - imgSizeHeight) / 2
-
-            pbResize.Left = left
-            pbResize.Top = top
+            pbResize.Left = (shWidth - pbResize.Width) / 2
+            pbResize.Top = (shHeight - pbResize.Height) / 2
             pbResize.Visible = True
         Catch
         End Try
